@@ -56,7 +56,7 @@ Partial Public Class Form1
                 If UseText2 Then
                     originalLogo3 = getText2()
                     scaleImage(originalLogo3, 3, selTextAngle2)
-                    Slider3.Value = Math.Max(logoLocation2.Width, logoLocation2.Height)
+                    Slider3.Value = Math.Max(logoLocation3.Width, logoLocation3.Height)
                     Slider3.Enabled = True
                     txtLetter2.Enabled = True
                     nudTextAngle2.Enabled = True

@@ -323,6 +323,65 @@ Module ResizeModule
         Return trimmed
     End Function 'CHG22
 
+    ''' <summary>
+    ''' Sizes item n (1 the logo, 2 the first text, 3 the second) from bmp. When angle is not 0 the
+    ''' bitmap is first turned with RotateImage. It is then fitted into the box newWidthN x
+    ''' newHeightN keeping its proportions, so its larger side fills the box: 300x100 in a box of
+    ''' 120 becomes 120x40. A box of 0 (not sized yet, or the text was cleared) starts from the base
+    ''' size bmpWN x bmpHN, 100 x 100. The result is curLogoN, and logoLocationN takes its size and
+    ''' keeps its place.
+    ''' </summary>
+    Public Sub scaleImage(ByVal bmp As Bitmap, ByVal n As Integer, Optional ByVal angle As Single = 0)
+
+        If angle <> 0 Then
+            bmp = RotateImage(bmp, angle)
+        End If
+
+        ' The first placement is on the cap's front, about the front panels' seam at x = 107, y =
+        ' 240: the logo centred on it, the first text just left of it, the second just right.
+        Select Case n
+            Case 1
+                curLogo1 = FitImage(bmp, newWidth1, newHeight1, bmpW1, bmpH1, logoLocation1, 0.5)
+            Case 2
+                curLogo2 = FitImage(bmp, newWidth2, newHeight2, bmpW2, bmpH2, logoLocation2, 1)
+            Case 3
+                curLogo3 = FitImage(bmp, newWidth3, newHeight3, bmpW3, bmpH3, logoLocation3, 0)
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' scaleImage's work for one item. leftOfSeam is the part of the item's width that goes left
+    ''' of x = 107 the first time the item is placed (while its location is empty).
+    ''' </summary>
+    Private Function FitImage(ByVal bmp As Bitmap, ByRef newWidth As Integer, ByRef newHeight As Integer, _
+                              ByRef bmpW As Integer, ByRef bmpH As Integer, ByRef location As Rectangle, _
+                              ByVal leftOfSeam As Single) As Bitmap
+
+        bmpW = 100
+        bmpH = 100
+        If newWidth = 0 Or newHeight = 0 Then
+            newWidth = bmpW
+            newHeight = bmpH
+        End If
+
+        Dim scale As Single = Math.Min(newWidth / bmp.Width, newHeight / bmp.Height)
+        Dim fitted As New Bitmap(CInt(bmp.Width * scale), CInt(bmp.Height * scale))
+
+        Using graph As Graphics = Graphics.FromImage(fitted)
+            graph.InterpolationMode = InterpolationMode.HighQualityBicubic
+            graph.DrawImage(bmp, 0, 0, fitted.Width, fitted.Height)
+        End Using
+
+        If location.IsEmpty Then
+            location.Location = New Point(107 - CInt(fitted.Width * leftOfSeam), 240 - fitted.Height \ 2)
+        End If
+        location.Size = fitted.Size
+
+        Return fitted
+
+    End Function
+
 End Module
 
 Public Enum PathAlign

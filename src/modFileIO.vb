@@ -457,6 +457,166 @@ Module modFileIO
         KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 
+    ''' <summary>
+    ''' Reads the template that saveTemplateXML wrote back into the design values and Form1's
+    ''' controls; setting a control runs its handler, which sets the value behind it. It follows
+    ''' ResetAllControls, so an element left empty keeps the reset's value.
+    ''' </summary>
+    Public Sub getTemplate()
+        Dim i As Integer
+        Dim strValue As String
+        ' The Image and Font check boxes are set last. Until then Font stays checked from the
+        ' reset, so the text handlers follow the text, outline and angle boxes as they are set.
+        Dim TempFromImage, TempFromFont As Boolean
+
+        Using reader As New XmlTextReader(TemplatePath & TemplateName & ".xml")
+            reader.XmlResolver = Nothing
+            Do While (reader.Read())
+                ' Reading an element leaves the reader on the node after its end tag. When that
+                ' node is the next element (written back to back), it is read here too.
+                Do While reader.NodeType = XmlNodeType.Element
+                    Select Case reader.Name
+                        Case "TempTeamName"
+                            Form1.txtTeamName.Text = reader.ReadElementContentAsString
+                        Case "logoLocation1_X"
+                            logoLocation1.X = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation1_Y"
+                            logoLocation1.Y = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation1_Width"
+                            logoLocation1.Width = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation1_Height"
+                            logoLocation1.Height = CInt(reader.ReadElementContentAsString)
+                            ' scaleImage fits the item into this square box, so it comes back
+                            ' as large as it was saved. A box of 0 sizes it anew.
+                            newWidth1 = Math.Max(logoLocation1.Width, logoLocation1.Height)
+                            newHeight1 = newWidth1
+                        Case "logoLocation2_X"
+                            logoLocation2.X = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation2_Y"
+                            logoLocation2.Y = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation2_Width"
+                            logoLocation2.Width = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation2_Height"
+                            logoLocation2.Height = CInt(reader.ReadElementContentAsString)
+                            newWidth2 = Math.Max(logoLocation2.Width, logoLocation2.Height)
+                            newHeight2 = newWidth2
+                        Case "logoLocation3_X"
+                            logoLocation3.X = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation3_Y"
+                            logoLocation3.Y = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation3_Width"
+                            logoLocation3.Width = CInt(reader.ReadElementContentAsString)
+                        Case "logoLocation3_Height"
+                            logoLocation3.Height = CInt(reader.ReadElementContentAsString)
+                            newWidth3 = Math.Max(logoLocation3.Width, logoLocation3.Height)
+                            newHeight3 = newWidth3
+                        Case "fromImage"
+                            TempFromImage = CBool(reader.ReadElementContentAsString)
+                        Case "fromFont"
+                            TempFromFont = CBool(reader.ReadElementContentAsString)
+                        Case "Wordmark"
+                            strValue = reader.ReadElementContentAsString
+                            If strValue <> String.Empty Then
+                                originalLogo1 = Image.FromStream(New MemoryStream(Convert.FromBase64String(strValue)))
+                                Form1.pbLogo.Image = originalLogo1
+                                scaleImage(originalLogo1, 1)
+                            End If
+                        Case "selExtraLayer"
+                            Form1.chkUseExtraLayer.CheckState = CInt(reader.ReadElementContentAsString)
+                        Case "layerCount"
+                            ' layerCount is the last Extra_Layer index, so it is set below from the
+                            ' layers read. An empty Extra_Layer0 keeps the reset's none.
+                            reader.ReadElementContentAsString()
+                        Case "Color1"
+                            c1 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color2"
+                            c2 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color3"
+                            c3 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color4"
+                            c4 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color5"
+                            c5 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color6"
+                            c6 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color7"
+                            c7 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color8"
+                            c8 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color9"
+                            c9 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color10"
+                            c10 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color11"
+                            c11 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "Color12"
+                            c12 = colorConv.ConvertFromString(reader.ReadElementContentAsString)
+                        Case "strLetter1"
+                            Form1.txtLetter1.Text = reader.ReadElementContentAsString
+                        Case "strLetter2"
+                            Form1.txtLetter2.Text = reader.ReadElementContentAsString
+                        Case "FontOutlineSize1"
+                            Form1.nudOutlineSize1.Value = CDec(reader.ReadElementContentAsString)
+                        Case "FontOutlineSize2"
+                            Form1.nudOutlineSize2.Value = CDec(reader.ReadElementContentAsString)
+                        Case "selTextAngle1"
+                            Form1.nudTextAngle1.Value = CDec(reader.ReadElementContentAsString)
+                        Case "selTextAngle2"
+                            Form1.nudTextAngle2.Value = CDec(reader.ReadElementContentAsString)
+                        Case "selFontSize"
+                            selFontSize = CSng(reader.ReadElementContentAsString)
+                        Case "selFontStyle"
+                            selFontStyle = CInt(reader.ReadElementContentAsString)
+                        Case "selFont"
+                            strValue = reader.ReadElementContentAsString
+                            ' A font that is not installed here keeps the current one.
+                            If IsFontInstalled(strValue) Then
+                                selFont = New Font(strValue, selFontSize, selFontStyle)
+                                Form1.txtSelectedFont.Text = strValue
+                            End If
+                        Case "UseText2"
+                            Form1.chkUseText2.CheckState = CInt(reader.ReadElementContentAsString)
+                        Case "LockText"
+                            Form1.chkLockText.CheckState = CInt(reader.ReadElementContentAsString)
+                        Case "selPinstripes"
+                            Form1.cboPinstripes.Text = reader.ReadElementContentAsString
+                        Case "selBill"
+                            Form1.cboBillElements.Text = reader.ReadElementContentAsString
+                        Case "selBiColor"
+                            Form1.chkBiColor.CheckState = CInt(reader.ReadElementContentAsString)
+                        Case "selEyelets"
+                            Form1.chkEyelets.CheckState = CInt(reader.ReadElementContentAsString)
+                        Case "selShadingLight"
+                            Form1.chkLight.CheckState = CInt(reader.ReadElementContentAsString)
+                        Case "selShadingDark"
+                            Form1.chkDark.CheckState = CInt(reader.ReadElementContentAsString)
+                        Case "selTexture"
+                            Form1.cboTextures.Text = reader.ReadElementContentAsString
+                        Case "imgOpacityLight"
+                            Form1.tbLight.Value = CInt(reader.ReadElementContentAsString)
+                        Case "imgOpacityDark"
+                            Form1.tbDark.Value = CInt(reader.ReadElementContentAsString)
+                        Case "textureOpacity"
+                            Form1.tbTextures.Value = CInt(reader.ReadElementContentAsString)
+                        Case Else
+                            ' Data and Options hold the elements; the loop above steps into them.
+                            If Not reader.Name.StartsWith("Extra_Layer") Then Exit Do
+                            i = CInt(reader.Name.Substring("Extra_Layer".Length))
+                            strValue = reader.ReadElementContentAsString
+                            If strValue <> String.Empty Then
+                                layerCount = i
+                                ReDim Preserve ImportedLayer(layerCount)
+                                ImportedLayer(layerCount) = Image.FromStream(New MemoryStream(Convert.FromBase64String(strValue)))
+                            End If
+                    End Select
+                Loop
+            Loop
+        End Using
+
+        Form1.chkFromImage.Checked = TempFromImage
+        Form1.chkFromFont.Checked = TempFromFont
+    End Sub
+
     Public Function IsFontInstalled(ByVal FontName As String) As Boolean
         ' Font falls back to another family when the name is not installed. A Name that differs
         ' from the request, ignoring case, means the font is missing.

@@ -1,4 +1,0 @@
-Partial Class Form1
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class
