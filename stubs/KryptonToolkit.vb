@@ -6,8 +6,21 @@ Imports System.ComponentModel
 
 Namespace ComponentFactory.Krypton.Toolkit
 
+    ''' <summary>
+    ''' Keeps the designer's sizes: Mono's fallback fonts measure wider than the designer's, and
+    ''' scaling to them would stretch the 512 x 512 cap box.
+    ''' </summary>
     Public Class KryptonForm
         Inherits Form
+
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+        End Sub
+
+        Protected Overrides ReadOnly Property ScaleChildren As Boolean
+            Get
+                Return False
+            End Get
+        End Property
     End Class
 
     Public Class KryptonPanel
@@ -294,6 +307,10 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonCheckBox
         Inherits CheckBox
 
+        Public Sub New()
+            AutoSize = True
+        End Sub
+
         Public ReadOnly Property Values As New KryptonValues(Me)
         Public Property LabelStyle As LabelStyle
     End Class
@@ -342,6 +359,12 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public Sub New()
             Controls.Add(Panel)
+        End Sub
+
+        ''' <summary>The designer sizes the box while its layout is suspended: the Panel follows at once.</summary>
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            Panel.Bounds = DisplayRectangle
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

@@ -141,6 +141,7 @@ Public Class DesignJobTests
         Dim up = GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic)
         up.Invoke(f.GEyeDropper1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
         Assert.Equal(App.Cap().GetPixel(300, 200).ToArgb(), c4.ToArgb())
+        Assert.Equal(c4, f.KryptonColorButton1.SelectedColor)
         Assert.True(Count(lime, New Rectangle(473, 487, 24, 24)) > 300)
     End Sub
 

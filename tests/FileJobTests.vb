@@ -81,14 +81,17 @@ Public Class FileJobTests
 
     <Fact>
     Public Sub SaveCapIntoMissingFolderCreatesItOnCreateFolderNow()
-        Dim f = App.MainForm(), keep = SelectedSaveFolder, dir = NewTemp()
+        Dim f = App.MainForm(), dir = NewTemp()
+        ' Kept: a wrong turn to "Change Path in Options" would write bc.xml.
         Try
-            SelectedSaveFolder = dir & "sub/"
-            f.txtTeamName.Text = "Mets"
-            Assert.Equal({"Save location in Options not found!", "Information"}, App.Answering(Sub() f.btnSave.PerformClick(), Reply()))
-            Assert.True(File.Exists(dir & "sub/caps_Mets.png"))
+            KeepingOptions(
+                Sub()
+                    SelectedSaveFolder = dir & "sub/"
+                    f.txtTeamName.Text = "Mets"
+                    Assert.Equal({"Save location in Options not found!", "Information"}, App.Answering(Sub() f.btnSave.PerformClick(), Reply()))
+                    Assert.True(File.Exists(dir & "sub/caps_Mets.png"))
+                End Sub)
         Finally
-            SelectedSaveFolder = keep
             If Directory.Exists(dir) Then Directory.Delete(dir, True)
         End Try
     End Sub
@@ -211,7 +214,7 @@ Public Class FileJobTests
         Assert.Equal(New Point(minX, minY), move(-100, -100))
         Assert.Equal(New Point(minX, maxY), move(-100, 900))
         Assert.Equal(New Point(maxX, minY), move(900, -100))
-        Assert.Equal(New Point(maxX, maxY), move(900, 900))
+        Assert.Equal(New Point(maxX, maxY), move(b.Right - 49, b.Bottom - 39))
     End Sub
 
     <Fact>

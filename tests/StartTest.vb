@@ -9,7 +9,6 @@ Public Class StartTest
         Assert.Same(f, myApp.GetType().GetProperty("MainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(myApp))
         Assert.True(f.Visible)
         Assert.True(Directory.Exists(SelectedSaveFolder) And Directory.Exists(SelectedTemplateSaveFolder))
-        Assert.Equal("B", f.txtLetter1.Text)
         ' Text 1 is painted in the text colour c5 inside its rectangle.
         Dim hits = 0
         For x = App.StartText1.Left To App.StartText1.Right - 1

@@ -62,9 +62,13 @@ Public Class TemplateTests
         Return f
     End Function
 
-    ''' <summary>Open Template as the user does it: the file dialog opens on the template saved last.</summary>
-    Private Sub OpenTemplate(f As Form1)
-        Assert.Equal({"Open Template"}, App.Answering(Sub() f.btnOpenTemplate.PerformClick(), Sub(d) App.Click(d, "Open")))
+    ''' <summary>Open Template as the user does it: file name typed in the dialog, then Open.</summary>
+    Private Sub OpenTemplate(f As Form1, name As String)
+        Assert.Equal({"Open Template"}, App.Answering(Sub() f.btnOpenTemplate.PerformClick(),
+            Sub(d)
+                d.Controls.OfType(Of ComboBox)().First(Function(c) c.Text.EndsWith(".xml")).Text = name
+                App.Click(d, "Open")
+            End Sub))
         App.Pump()
     End Sub
 
@@ -85,7 +89,7 @@ Public Class TemplateTests
         f.ResetAllControls()
         App.Pump()
         Assert.True(Differ(cap, App.Cap()) > 1000)
-        OpenTemplate(f)
+        OpenTemplate(f, "Red_Sox.xml")
         Assert.Equal(saved, Design(f))
         Assert.Equal(0, Differ(cap, App.Cap()))
         Assert.Equal(New Size(60, 30), f.pbLogo.Image.Size)
@@ -95,17 +99,17 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
-    Public Sub TemplateWithFontNotInstalledKeepsTheCurrentFont()
+    Public Sub TemplateWrittenBackToBackNamingAFontNotInstalledLoadsAllButKeepsTheFont()
         Dim f = Changed()
         Dim file = SelectedTemplateSaveFolder & "Red_Sox.xml"
-        IO.File.WriteAllText(file, IO.File.ReadAllText(file).Replace("DejaVu Serif", "No Such Font"))
+        IO.File.WriteAllText(file, Text.RegularExpressions.Regex.Replace(IO.File.ReadAllText(file), ">\s+<", "><").Replace("DejaVu Serif", "No Such Font"))
         f.ResetAllControls()
         Dim current = selFont.Name
-        OpenTemplate(f)
-        Assert.Equal(current, selFont.Name)
-        Assert.Equal(current, f.txtSelectedFont.Text)
-        Assert.Equal("XY", strLetter1)
-        Assert.Equal(90, selFontSize)
+        OpenTemplate(f, "Red_Sox.xml")
+        Assert.Equal({current, current}, {selFont.Name, f.txtSelectedFont.Text})
+        Assert.Equal({"Red_Sox", "XY", "Z", "90", "Bold", "Mesh", "70"}, {TempTeamName, strLetter1, strLetter2, selFontSize.ToString(), selFontStyle.ToString(), f.cboTextures.Text, f.tbTextures.Value.ToString()})
+        Assert.Equal(New Rectangle(300, 320, 80, 40), logoLocation1)
+        Assert.Equal(1, layerCount)
     End Sub
 
     <Fact>
