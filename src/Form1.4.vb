@@ -382,7 +382,7 @@ Partial Public Class Form1
                     ' The old file is deleted first, then the new image is written under the same
                     ' name.
                     My.Computer.FileSystem.DeleteFile(SelectedSaveFolder + txtNewTeamName.Text)
-                    b.Save(SelectedSaveFolder + txtNewTeamName.Text, System.Drawing.Imaging.ImageFormat.Png)
+                    b.Save((SelectedSaveFolder + txtNewTeamName.Text).Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                     KryptonMessageBox.Show("Ballcap Saved" + ControlChars.NewLine + ControlChars.NewLine + SelectedSaveFolder + txtNewTeamName.Text, "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 ElseIf iReturn = 7 Then
@@ -424,7 +424,7 @@ Partial Public Class Form1
                 'release the unmanaged resources held by the task dialog
                 KryptonTaskDialog.Dispose()
             Else
-                b.Save(SelectedSaveFolder + txtNewTeamName.Text, System.Drawing.Imaging.ImageFormat.Png)
+                b.Save((SelectedSaveFolder + txtNewTeamName.Text).Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                 KryptonMessageBox.Show("Ballcap Saved" + ControlChars.NewLine + ControlChars.NewLine + SelectedSaveFolder + txtNewTeamName.Text, "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
 
@@ -448,7 +448,7 @@ Partial Public Class Form1
         Dim b As New System.Drawing.Bitmap(pbBallcap.ClientSize.Width, pbBallcap.ClientSize.Height)
         pbBallcap.DrawToBitmap(b, pbBallcap.ClientRectangle)
         System.IO.Directory.CreateDirectory(SelectedSaveFolder)
-        b.Save(SelectedSaveFolder + txtNewTeamName.Text, System.Drawing.Imaging.ImageFormat.Png)
+        b.Save((SelectedSaveFolder + txtNewTeamName.Text).Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
         KryptonMessageBox.Show("Ballcap Saved" + ControlChars.NewLine + ControlChars.NewLine + SelectedSaveFolder + txtNewTeamName.Text, "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 

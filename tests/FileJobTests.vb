@@ -4,7 +4,7 @@ Imports System.Reflection
 ''' <summary>Issue 8: team name, Save Cap, Save Template, Options and Exit, and the rules under them.</summary>
 Public Class FileJobTests
 
-    ''' <summary>A folder name under the temp folder that does not exist yet, ending with "/" (GDI+ keeps backslashes).</summary>
+    ''' <summary>A folder name under the temp folder that does not exist yet, ending with "/".</summary>
     Private Function NewTemp() As String
         Return Path.Combine(Path.GetTempPath(), "bcjob" & Guid.NewGuid().ToString("N")) & "/"
     End Function
@@ -60,7 +60,8 @@ Public Class FileJobTests
         Dim f = App.MainForm(), keep = SelectedSaveFolder, dir = NewTemp()
         Directory.CreateDirectory(dir)
         Try
-            SelectedSaveFolder = dir
+            ' Written as the program writes its own folders, ending with "\"; the file must land inside.
+            SelectedSaveFolder = dir.TrimEnd("/"c) & "\"
             f.txtTeamName.Text = "Cubs"
             Dim file = dir & "caps_Cubs.png"
             Assert.Equal({"Information"}, App.Answering(Sub() f.btnSave.PerformClick(), Reply()))
@@ -86,7 +87,7 @@ Public Class FileJobTests
         Try
             KeepingOptions(
                 Sub()
-                    SelectedSaveFolder = dir & "sub/"
+                    SelectedSaveFolder = dir & "sub\"
                     f.txtTeamName.Text = "Mets"
                     Assert.Equal({"Save location in Options not found!", "Information"}, App.Answering(Sub() f.btnSave.PerformClick(), Reply()))
                     Assert.True(File.Exists(dir & "sub/caps_Mets.png"))
