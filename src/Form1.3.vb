@@ -36,7 +36,7 @@ Partial Public Class Form1
 
         KryptonContextMenuRadioButton1.Checked = True
         If AutoUpdateOn Then
-            AutoUpdater.Start("http://updates.example/ballcap/Ballcap_Creator_cast.xml", False)
+            AutoUpdater.Start("https://updates.example/ballcap/Ballcap_Creator_cast.xml", False)
         End If
     End Sub
 
@@ -104,7 +104,7 @@ Partial Public Class Form1
                 btnNudgeRight.Enabled = True
             End If
 
-            If (fromFont = False) Or (noText And (Not noText2 And Not UseText2)) Then
+            If (fromFont = False) Or (noText And (noText2 Or Not UseText2)) Then
                 btnNudgeUp.Enabled = False
                 btnNudgeDown.Enabled = False
                 btnNudgeLeft.Enabled = False

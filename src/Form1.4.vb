@@ -30,6 +30,7 @@ Partial Public Class Form1
             txtLetter2.Enabled = True
             If Not strLetter1 = "" Then
                 noText = False
+                If originalLogo2 IsNot Nothing Then originalLogo2.Dispose()
                 originalLogo2 = getText1()
                 scaleImage(originalLogo2, 2, selTextAngle1)
                 ' The slider shows the larger side of logoLocation2, for example 120 for a 120 by
@@ -430,6 +431,8 @@ Partial Public Class Form1
 
         Catch ex As Exception
             KryptonMessageBox.Show(ex.Message, "Information", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            b.Dispose()
         End Try
 
     End Sub
@@ -449,6 +452,7 @@ Partial Public Class Form1
         pbBallcap.DrawToBitmap(b, pbBallcap.ClientRectangle)
         System.IO.Directory.CreateDirectory(SelectedSaveFolder)
         b.Save((SelectedSaveFolder + txtNewTeamName.Text).Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
+        b.Dispose()
         KryptonMessageBox.Show("Ballcap Saved" + ControlChars.NewLine + ControlChars.NewLine + SelectedSaveFolder + txtNewTeamName.Text, "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 
@@ -486,6 +490,9 @@ Partial Public Class Form1
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            ' A template that fails to load must not leave the wait cursor or the paused repaints.
+            DoNotLoad = False
+            Me.Cursor = Cursors.Default
             KryptonMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -505,9 +512,13 @@ Partial Public Class Form1
 
         If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
-        ' The stream is closed once the image is built.
+        ' The file is closed once it is copied. The image keeps reading from the copy in memory,
+        ' which stays open for as long as the image lives.
         Using bmpTemp As Stream = File.OpenRead(OpenFileDialog1.FileName)
-            originalLogo1 = DirectCast(Image.FromStream(bmpTemp), Bitmap)
+            Dim logoCopy As New MemoryStream
+            bmpTemp.CopyTo(logoCopy)
+            logoCopy.Position = 0
+            originalLogo1 = DirectCast(Image.FromStream(logoCopy), Bitmap)
         End Using
 
         pbLogo.Image = originalLogo1
@@ -551,7 +562,8 @@ Partial Public Class Form1
         OpenFileDialog1.Multiselect = True
         Try
             If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' A new import replaces all earlier layers instead of adding to them.
+                ' A new import replaces all earlier layers instead of adding to them, and releases them.
+                If ImportedLayer IsNot Nothing Then Array.ForEach(ImportedLayer, Sub(layer) If layer IsNot Nothing Then layer.Dispose())
                 ImportedLayer = Nothing
                 Dim y As Integer = 0
                 ' layerCount is the top index, not the count. For example, 3 files give layerCount

@@ -195,7 +195,7 @@ Partial Public Class Form1
             End If
 
             ' When there is no text, or the font mode is off, the overpic2 and overpic3 flags are
-            ' not touched here and keep their previous values.
+            ' cleared, so the wheel does not resize a text that is not shown.
             If fromFont = True And noText = False Then
                 If PointIsOverPicture2(e.X, e.Y) Then
                     mouse_cursor = Cursors.SizeAll
@@ -203,6 +203,8 @@ Partial Public Class Form1
                 Else
                     overpic2 = False
                 End If
+            Else
+                overpic2 = False
             End If
 
             If fromFont = True And noText2 = False Then
@@ -212,6 +214,8 @@ Partial Public Class Form1
                 Else
                     overpic3 = False
                 End If
+            Else
+                overpic3 = False
             End If
 
 
@@ -644,6 +648,7 @@ Partial Public Class Form1
         Bm = t.TextOnPathBitmap()
 
         TextPath.Dispose()
+        t.FontTOP.Dispose()
 
         Return Bm
 
@@ -680,6 +685,7 @@ Partial Public Class Form1
         Bm = t.TextOnPathBitmap()
 
         TextPath.Dispose()
+        t.FontTOP.Dispose()
 
         Return Bm
 
@@ -695,6 +701,7 @@ Partial Public Class Form1
 
                 strLetter1 = txtLetter1.Text
 
+                If originalLogo2 IsNot Nothing Then originalLogo2.Dispose()
                 originalLogo2 = CType(getText1(), Bitmap)
                 Call scaleImage(originalLogo2, 2, CInt(selTextAngle1))
 

@@ -421,20 +421,24 @@ Module ModBallcap
             Case 1
                 ' textureOpacity is a fraction from 0 to 1 that scales the texture's alpha through
                 ' SetImgOpacity.
-                texKnit = SetImgOpacity(texKnit, textureOpacity)
-                e.Graphics.DrawImage(texKnit, 0, 0, 512, 512)
+                Using texture As Image = SetImgOpacity(texKnit, textureOpacity)
+                    e.Graphics.DrawImage(texture, 0, 0, 512, 512)
+                End Using
 
             Case 2
-                texMesh = SetImgOpacity(texMesh, textureOpacity)
-                e.Graphics.DrawImage(texMesh, 0, 0, 512, 512)
+                Using texture As Image = SetImgOpacity(texMesh, textureOpacity)
+                    e.Graphics.DrawImage(texture, 0, 0, 512, 512)
+                End Using
 
             Case 3
-                texMotted = SetImgOpacity(texMotted, textureOpacity)
-                e.Graphics.DrawImage(texMotted, 0, 0, 512, 512)
+                Using texture As Image = SetImgOpacity(texMotted, textureOpacity)
+                    e.Graphics.DrawImage(texture, 0, 0, 512, 512)
+                End Using
 
             Case 4
-                texGrain = SetImgOpacity(texGrain, textureOpacity)
-                e.Graphics.DrawImage(texGrain, 0, 0, 512, 512)
+                Using texture As Image = SetImgOpacity(texGrain, textureOpacity)
+                    e.Graphics.DrawImage(texture, 0, 0, 512, 512)
+                End Using
 
         End Select
 
@@ -469,18 +473,20 @@ Module ModBallcap
 
         If selShadingLight Then
             Dim BackGroundImgL As Image = My.Resources.Shading_Light
-            BackGroundImgL = SetImgOpacity(BackGroundImgL, imgOpacityLight)
-            ' Shading is drawn one pixel lower than the other layers, so its bottom row falls
-            ' outside the canvas.
-            e.Graphics.DrawImage(BackGroundImgL, 0, 1, 512, 512)
+            Using shading As Image = SetImgOpacity(BackGroundImgL, imgOpacityLight)
+                ' Shading is drawn one pixel lower than the other layers, so its bottom row falls
+                ' outside the canvas.
+                e.Graphics.DrawImage(shading, 0, 1, 512, 512)
+            End Using
             BackGroundImgL.Dispose()
         End If
 
         ' Dark shading is drawn after light, so it lies on top when both are on.
         If selShadingDark Then
             Dim BackGroundImgD As Image = My.Resources.Shading_Dark
-            BackGroundImgD = SetImgOpacity(BackGroundImgD, imgOpacityDark)
-            e.Graphics.DrawImage(BackGroundImgD, 0, 1, 512, 512)
+            Using shading As Image = SetImgOpacity(BackGroundImgD, imgOpacityDark)
+                e.Graphics.DrawImage(shading, 0, 1, 512, 512)
+            End Using
             BackGroundImgD.Dispose()
         End If
 

@@ -76,6 +76,6 @@ Public Class Options
     End Sub
 
     Private Sub btnCheckNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckNow.Click
-        AutoUpdaterDotNET.AutoUpdater.Start("http://updates.example/Ballcap_Creator_cast.xml", True)
+        AutoUpdaterDotNET.AutoUpdater.Start("https://updates.example/Ballcap_Creator_cast.xml", True)
     End Sub
 End Class

@@ -23,11 +23,11 @@ Module ResizeModule
         Dim graphC As System.Drawing.Graphics
         Dim imgTemp As Bitmap, imgDial As Bitmap
 
-        'Measure the original image unrotated and rotated by 70 degrees.
+        'Measure the original image unrotated and rotated by angle.
         Dim r As Rectangle = BoundingBox(b.Size, 0)
-        ' The canvas size depends only on the size of b and never on angle. For a 100x50 logo the
-        ' 70 degree box is 81x111, so the canvas becomes 111x111.
-        Dim r2 As Rectangle = BoundingBox(b.Size, 70)
+        ' The canvas holds the logo both unrotated and turned by angle, so no corner is cut off. For
+        ' a 100x50 logo at 45 degrees the box is 106x106, so the canvas becomes 106x106.
+        Dim r2 As Rectangle = BoundingBox(b.Size, angle)
 
         Dim newW As Single = Math.Max(r.Width, r2.Width)
         Dim newH As Single = Math.Max(r.Height, r2.Height)
@@ -113,6 +113,7 @@ Module ResizeModule
         r = New Rectangle(CInt(xd / 2#), CInt(yd / 2#), OrignalImage.Size.Width, OrignalImage.Size.Height)
         gd.PageUnit = GraphicsUnit.Pixel
         gd.DrawImage(OrignalImage, r)
+        gd.Dispose()
 
         Return NewB
 
@@ -302,9 +303,9 @@ Module ResizeModule
                 End If
             Next
 
-            ' The width is x_max-x_min+2, and the same rule applies to the height. A single
-            ' visible pixel at (5,5) gives bounds at (4,4) with size 2x2.
-            bounds = Rectangle.FromLTRB(x_min - 1, y_min - 1, x_max + 1, y_max + 1)
+            ' The width is x_max-x_min+1, and the same rule applies to the height. A single
+            ' visible pixel at (5,5) gives bounds at (5,5) with size 1x1.
+            bounds = Rectangle.FromLTRB(x_min, y_min, x_max + 1, y_max + 1)
         Finally
             If imageData IsNot Nothing Then
                 source.UnlockBits(imageData)

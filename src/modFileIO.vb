@@ -119,15 +119,19 @@ Module modFileIO
         End If
     End Sub
 
-    Public Sub saveTemplateXML()
+    ''' <summary>
+    ''' Returns True when the whole template was written; on an error it shows it and returns False.
+    ''' </summary>
+    Public Function saveTemplateXML() As Boolean
         Dim i As Integer
+        Dim writer As XmlWriter = Nothing
         Try
             Dim strWriter As New XmlWriterSettings
             strWriter.Indent = True
 
             ' The file name is TemplateName plus ".xml" inside SelectedTemplateSaveFolder, which
             ' must end with a separator.
-            Dim writer As XmlWriter = XmlWriter.Create(SelectedTemplateSaveFolder & TemplateName & ".xml", strWriter)
+            writer = XmlWriter.Create(SelectedTemplateSaveFolder & TemplateName & ".xml", strWriter)
 
             With writer
                 .WriteStartDocument()
@@ -382,10 +386,15 @@ Module modFileIO
                 .WriteEndDocument()
                 .Close()
             End With
+            Return True
         Catch ex As Exception
             KryptonMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        Finally
+            ' The file is released on the error path too.
+            If writer IsNot Nothing Then writer.Close()
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' There are three paths: a missing folder offers to create it, a new file is saved directly,
@@ -426,8 +435,7 @@ Module modFileIO
 
             Else
                 'Saves XML File here for template
-                saveTemplateXML()
-                KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                If saveTemplateXML() Then KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         Else
             ' The DialogResult is compared with vbYes and vbNo. DialogResult.Yes and vbYes both
@@ -435,12 +443,16 @@ Module modFileIO
             Dim answer As Integer = KryptonMessageBox.Show("File exist." & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml" & vbCrLf & vbCrLf & "Do you want to overwrite the existing file?", "Overwrite file?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             If answer = vbYes Then
-                ' The old file is removed before the new one is written, so if saveTemplateXML
-                ' fails the previous template is gone.
-                FileIO.FileSystem.DeleteFile(SelectedTemplateSaveFolder & TemplateName & ".xml")
+                ' The old file is moved aside while the new one is written. It is deleted once the
+                ' new one is saved, and put back if saveTemplateXML fails.
+                FileIO.FileSystem.MoveFile(SelectedTemplateSaveFolder & TemplateName & ".xml", SelectedTemplateSaveFolder & TemplateName & ".xml.bak", True)
                 'Save the file
-                saveTemplateXML()
-                KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                If saveTemplateXML() Then
+                    FileIO.FileSystem.DeleteFile(SelectedTemplateSaveFolder & TemplateName & ".xml.bak")
+                    KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Else
+                    FileIO.FileSystem.MoveFile(SelectedTemplateSaveFolder & TemplateName & ".xml.bak", SelectedTemplateSaveFolder & TemplateName & ".xml", True)
+                End If
             ElseIf answer = vbNo Then
                 Exit Sub
             End If
@@ -453,8 +465,7 @@ Module modFileIO
     Public Sub CreateFolder_Execute()
         Directory.CreateDirectory(SelectedTemplateSaveFolder)
         'Saves XML File here for template after folder is created
-        saveTemplateXML()
-        KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If saveTemplateXML() Then KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 
     ''' <summary>

@@ -1,6 +1,6 @@
 ' Stand-in for AutoUpdater.NET (AutoUpdaterDotNET.AutoUpdater), with only the member the program uses:
 ' Start(appCast, flag). Its appcast is this stand-in's own plain XML, for example
-'   <items><item><version>1.1.0.0</version><url>http://updates.example/ballcap/file.txt</url></item></items>
+'   <items><item><version>1.1.0.0</version><url>https://updates.example/ballcap/file.txt</url></item></items>
 ' (stubs/updates/ holds the one the program asks for).
 Imports System.IO
 Imports System.Net

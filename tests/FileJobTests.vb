@@ -109,6 +109,13 @@ Public Class FileJobTests
             IO.File.WriteAllText(file, "old")
             Assert.Equal({"Overwrite file?"}, App.Answering(Sub() f.btnSaveTemplate.PerformClick(), Reply("No")))
             Assert.Equal("old", IO.File.ReadAllText(file))
+            ' A save that fails keeps the old file and says no "Template Saved". Here Text 2 holds a line
+            ' break pasted from a word processor (a vertical tab), which XML cannot hold.
+            Dim text2 = f.txtLetter2.Text
+            f.txtLetter2.Text = "C" & ChrW(11) & "D"
+            Assert.Equal({"Overwrite file?", "Error"}, App.Answering(Sub() f.btnSaveTemplate.PerformClick(), Reply("Yes")))
+            Assert.Equal("old", IO.File.ReadAllText(file))
+            f.txtLetter2.Text = text2
             Assert.Equal({"Overwrite file?", "Information"}, App.Answering(Sub() f.btnSaveTemplate.PerformClick(), Reply("Yes")))
             Assert.Contains("<TempTeamName>Blue Jays</TempTeamName>", IO.File.ReadAllText(file))
             f.txtTeamName.Text = "Reds"

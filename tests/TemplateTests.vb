@@ -96,6 +96,14 @@ Public Class TemplateTests
         Assert.Equal(2, ImportedLayer.Length)
         Assert.Equal("2", f.txtExtraLayers.Text)
         Assert.Equal("Template ""Red_Sox"" Loaded", f.ToolStripStatusLabel1.Text)
+        ' A file that is no template: the error is shown, then the cursor and the repaints come back.
+        IO.File.WriteAllText(SelectedTemplateSaveFolder & "Broken.xml", "no template")
+        Assert.Equal({"Open Template", "Error"}, App.Answering(Sub() f.btnOpenTemplate.PerformClick(),
+            Sub(d)
+                If d.Text = "Error" Then App.Click(d, "OK") Else d.Controls.OfType(Of ComboBox)().First(Function(c) c.Text.EndsWith(".xml")).Text = "Broken.xml" : App.Click(d, "Open")
+            End Sub))
+        Assert.False(CBool(GetType(Form1).GetField("DoNotLoad", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
+        Assert.Equal(Cursors.Default, f.Cursor)
     End Sub
 
     <Fact>

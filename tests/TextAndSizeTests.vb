@@ -82,6 +82,11 @@ Public Class TextAndSizeTests
         f.nudTextAngle1.Value = 90
         Dim turned = Ink(curLogo2)
         Assert.True(turned.Height > 2 * turned.Width, turned.ToString)
+        ' A square turned by 45 degrees keeps its corners: its ink spans the square's diagonal, 141.
+        Dim square As New Bitmap(100, 100)
+        Using g = Graphics.FromImage(square) : g.Clear(Color.Red) : End Using
+        Dim diamond = Ink(RotateImage(square, 45))
+        Assert.True(diamond.Width >= 138 And diamond.Height >= 138, diamond.ToString)
     End Sub
 
     <Fact>
