@@ -1,12 +1,8 @@
 Imports System.IO
 Imports ComponentFactory.Krypton.Toolkit
-Imports CustomFontDialog
-
-Imports ColorPickerLib
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Text
 Partial Public Class Form1
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
 #Region "Initalize Variables"
 

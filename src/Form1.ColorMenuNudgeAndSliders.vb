@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
     ''' <summary>
     ''' Values outside 0 to 359 wrap around. Writing Value raises ValueChanged again, so the wrapped
     ''' angle is applied and redrawn by that nested call, not by this one.

@@ -1,12 +1,7 @@
-Imports System.Drawing.Drawing2D
-Imports System.Xml
-Imports System.Drawing.Text
-Imports System.Dynamic
 Imports AutoUpdaterDotNET
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class Form1
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         setDefaultSaveFolder()

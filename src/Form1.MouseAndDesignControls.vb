@@ -1,15 +1,4 @@
-Imports System.Drawing.Drawing2D
-
-
-Imports System.Runtime.InteropServices
-
-
-Imports System.Drawing.Text
-
-Imports AutoUpdaterDotNET
-
 Partial Public Class Form1
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     ''' <summary>
     ''' Each wheel notch changes width and height by 2 px. Growth stops once either side reaches

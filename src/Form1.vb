@@ -1,7 +1,3 @@
-Imports AutoUpdaterDotNET
-Imports CustomFontDialog
-Imports ComponentFactory.Krypton.Toolkit
-
 Partial Public Class Form1
 
     Dim fontDialog As New CustomFontDialog.FontDialog
