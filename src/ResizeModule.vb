@@ -3,7 +3,6 @@ Imports System.Drawing.Imaging
 Imports System.Runtime.InteropServices
 
 Module ResizeModule
-    'CHG24
     Public originalLogo1 As Bitmap, curLogo1 As Bitmap
     Public newX1 As Integer, newY1 As Integer, bmpW1 As Integer, bmpH1 As Integer, logoLocation1 As Rectangle
     Public newWidth1 As Integer, newHeight1 As Integer
@@ -17,7 +16,7 @@ Module ResizeModule
     Public newWidth3 As Integer, newHeight3 As Integer
 
     Public Function RotateImage(ByVal b As Bitmap, _
-         ByVal angle As Single) As Bitmap 'CHG44
+         ByVal angle As Single) As Bitmap
 
         'Graphics object for the new memory bitmap
         Dim graphC As System.Drawing.Graphics
@@ -64,9 +63,9 @@ Module ResizeModule
         graphC.DrawImage(imgTemp, New Point(0, 0))
 
         'The following two statements just clean up the application resources that we've used.
-        graphC.Dispose() 'CHG43
+        graphC.Dispose()
         ' b is not disposed here. The caller owns both b and the returned bitmap.
-        imgTemp.Dispose() 'CHG43
+        imgTemp.Dispose()
 
         Return imgDial
 
@@ -79,7 +78,7 @@ Module ResizeModule
 
         Dim w As Integer
 
-        w = Newr.Size.Height 'CHG46
+        w = Newr.Size.Height
 
         If Newr.Size.Width > w Then
             w = Newr.Size.Width
@@ -92,7 +91,7 @@ Module ResizeModule
     End Function
 
     Private Function CenterBitmap(ByVal OrignalImage As Bitmap, _
-                               ByVal SqsR As Rectangle) As Bitmap 'CHG45
+                               ByVal SqsR As Rectangle) As Bitmap
 
         Dim NewB As New Bitmap(SqsR.Size.Width, SqsR.Size.Height)
 
@@ -185,7 +184,7 @@ Module ResizeModule
         ' 100x50.
         Return New Rectangle With {.Height = CInt(b - t), .Width = CInt(r - l)}
 
-    End Function 'CHG44, CHG45, CHG46 'CHG43
+    End Function
 
     ''' <summary>
     '''     Trims a image (png transparency is taken in consideration).
@@ -322,7 +321,7 @@ Module ResizeModule
         End Using
 
         Return trimmed
-    End Function 'CHG22
+    End Function
 
     ''' <summary>
     ''' Sizes item n (1 the logo, 2 the first text, 3 the second) from bmp. When angle is not 0 the
@@ -389,4 +388,4 @@ Public Enum PathAlign
     Left
     Center
     Right
-End Enum 'CHG16
+End Enum
