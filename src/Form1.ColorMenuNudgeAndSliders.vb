@@ -197,12 +197,12 @@ Partial Public Class Form1
     ''' MouseDown starts the repeat timer and MouseUp stops it. The Click event still fires on
     ''' release, so even a short press nudges by at least one pixel.
     ''' </summary>
-    Private Sub btnNudgeUP_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnNudgeUp.MouseDown
+    Private Sub btnNudgeUp_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnNudgeUp.MouseDown
         ' Records which direction Timer1_Tick should apply.
         nudgeButton = "NudgeUP"
         Timer1.Enabled = True
     End Sub
-    Private Sub btnNudgeUP_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnNudgeUp.MouseUp
+    Private Sub btnNudgeUp_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnNudgeUp.MouseUp
         Timer1.Enabled = False
     End Sub
     Private Sub btnNudgeDown_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnNudgeDown.MouseDown

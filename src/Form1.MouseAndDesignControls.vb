@@ -5,7 +5,7 @@ Partial Public Class Form1
     ''' 199, so the largest size is 199–200, and shrinking stops at 21, so the smallest is 20–21.
     ''' Example: 198 becomes 200, and no larger.
     ''' </summary>
-    Private Sub pbNewLogo_MouseWheel(sender As Object, e As MouseEventArgs) Handles Me.MouseWheel
+    Private Sub Form1_MouseWheel(sender As Object, e As MouseEventArgs) Handles Me.MouseWheel
 
 
         ' This is handled on the form. It acts on whichever items the last MouseMove marked as
@@ -75,7 +75,7 @@ Partial Public Class Form1
 #Region "Picture Dragging"
 
 
-    Private Sub picCanvas_MouseDown(sender As Object, e As MouseEventArgs) Handles pbBallcap.MouseDown
+    Private Sub pbBallcap_MouseDown(sender As Object, e As MouseEventArgs) Handles pbBallcap.MouseDown
 
 
 
@@ -131,7 +131,7 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub picCanvas_MouseMove(sender As Object, e As MouseEventArgs) Handles pbBallcap.MouseMove
+    Private Sub pbBallcap_MouseMove(sender As Object, e As MouseEventArgs) Handles pbBallcap.MouseMove
 
         Dim newLocation As Point
 
@@ -216,7 +216,7 @@ Partial Public Class Form1
 
 
     End Sub
-    Private Sub pbNewLogo_MouseUp(sender As Object, e As MouseEventArgs) Handles pbBallcap.MouseUp
+    Private Sub pbBallcap_MouseUp(sender As Object, e As MouseEventArgs) Handles pbBallcap.MouseUp
 
 
         ' Every drag stops on release, whichever item was grabbed.
@@ -420,7 +420,7 @@ Partial Public Class Form1
         pbBallcap.Invalidate()
     End Sub
 
-    Private Sub cboBill_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboBillElements.SelectedIndexChanged
+    Private Sub cboBillElements_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboBillElements.SelectedIndexChanged
         Select Case cboBillElements.Text
             Case "None"
                 selBill = 0
@@ -611,10 +611,10 @@ Partial Public Class Form1
         Dim TextPath As New System.Drawing.Drawing2D.GraphicsPath
 
         Dim t As New TextOnPath
-        Dim Textsize As Integer = strLetter1.Length
+        Dim TextLength As Integer = strLetter1.Length
         ' The text runs along a horizontal line at y = 300, with a length of font size × character
         ' count + 120. Example: size 20 and 5 characters give a line from x = 1 to x = 220.
-        TextPath.AddLine(New System.Drawing.Point(1, 300), New System.Drawing.Point(CInt(selFontSize * Textsize + 120), 300))
+        TextPath.AddLine(New System.Drawing.Point(1, 300), New System.Drawing.Point(CInt(selFontSize * TextLength + 120), 300))
         t.PathDataTOP = TextPath.PathData()
 
 
@@ -652,8 +652,8 @@ Partial Public Class Form1
         Dim TextPath As New System.Drawing.Drawing2D.GraphicsPath
 
         Dim t As New TextOnPath
-        Dim Textsize As Integer = strLetter2.Length
-        TextPath.AddLine(New System.Drawing.Point(1, 300), New System.Drawing.Point(CInt(selFontSize * Textsize + 120), 300))
+        Dim TextLength As Integer = strLetter2.Length
+        TextPath.AddLine(New System.Drawing.Point(1, 300), New System.Drawing.Point(CInt(selFontSize * TextLength + 120), 300))
         t.PathDataTOP = TextPath.PathData()
 
 

@@ -45,12 +45,12 @@ Module modFileIO
     End Sub
 
     Public Sub setOptions()
-        Dim strWriter As New XmlWriterSettings
-        strWriter.Indent = True
+        Dim writerSettings As New XmlWriterSettings
+        writerSettings.Indent = True
 
         ' setDefaultSaveFolder must run first to set MyDocumentsPath. XmlWriter.Create replaces
         ' any existing bc.xml.
-        Dim writer As XmlWriter = XmlWriter.Create(MyDocumentsPath & "bc.xml", strWriter)
+        Dim writer As XmlWriter = XmlWriter.Create(MyDocumentsPath & "bc.xml", writerSettings)
 
         With writer
             .WriteStartDocument()
@@ -126,12 +126,12 @@ Module modFileIO
         Dim i As Integer
         Dim writer As XmlWriter = Nothing
         Try
-            Dim strWriter As New XmlWriterSettings
-            strWriter.Indent = True
+            Dim writerSettings As New XmlWriterSettings
+            writerSettings.Indent = True
 
             ' The file name is TemplateName plus ".xml" inside SelectedTemplateSaveFolder, which
             ' must end with a separator.
-            writer = XmlWriter.Create(SelectedTemplateSaveFolder & TemplateName & ".xml", strWriter)
+            writer = XmlWriter.Create(SelectedTemplateSaveFolder & TemplateName & ".xml", writerSettings)
 
             With writer
                 .WriteStartDocument()

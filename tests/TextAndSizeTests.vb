@@ -111,7 +111,7 @@ Public Class TextAndSizeTests
     <Fact>
     Public Sub MouseWheelOverTextGrowsAndShrinksIt()
         Dim f = Ready("XY", "C")
-        Mouse(f, "picCanvas_MouseMove", Over(curLogo2, logoLocation2))
+        Mouse(f, "pbBallcap_MouseMove", Over(curLogo2, logoLocation2))
         Dim wheel = GetType(Control).GetMethod("OnMouseWheel", BindingFlags.Instance Or BindingFlags.NonPublic)
         wheel.Invoke(f, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
         Assert.Equal(102, Math.Max(logoLocation2.Width, logoLocation2.Height))
@@ -124,9 +124,9 @@ Public Class TextAndSizeTests
     Public Sub DragAndNudgeMoveTheTextUnderThem()
         Dim f = Ready("B", "C")
         Dim start = logoLocation2.Location, p = Over(curLogo2, logoLocation2)
-        Mouse(f, "picCanvas_MouseDown", p)
-        Mouse(f, "picCanvas_MouseMove", p + New Size(30, 20))
-        Mouse(f, "pbNewLogo_MouseUp", p + New Size(30, 20))
+        Mouse(f, "pbBallcap_MouseDown", p)
+        Mouse(f, "pbBallcap_MouseMove", p + New Size(30, 20))
+        Mouse(f, "pbBallcap_MouseUp", p + New Size(30, 20))
         Assert.Equal(start + New Size(30, 20), logoLocation2.Location)
         f.rdoNudgeText1.Checked = True
         f.btnNudgeRight.PerformClick()
