@@ -375,14 +375,14 @@ Partial Public Class Form1
                                                  MessageBoxButtons.YesNo, _
                                                  MessageBoxIcon.Question)
 
-                If iReturn = 6 Then ' <--- Yes button was clicked, its vlaue is 6.
+                If iReturn = DialogResult.Yes Then
                     ' The old file is deleted first, then the new image is written under the same
                     ' name.
                     My.Computer.FileSystem.DeleteFile(SelectedSaveFolder + txtNewTeamName.Text)
                     b.Save((SelectedSaveFolder + txtNewTeamName.Text).Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                     KryptonMessageBox.Show("Ballcap Saved" + ControlChars.NewLine + ControlChars.NewLine + SelectedSaveFolder + txtNewTeamName.Text, "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
-                ElseIf iReturn = 7 Then
+                ElseIf iReturn = DialogResult.No Then
                     ' No leaves without saving anything.
                     Exit Sub
                 End If
@@ -392,8 +392,7 @@ Partial Public Class Form1
                 KryptonTaskDialog.WindowTitle = "Save location in Options not found!"
                 KryptonTaskDialog.MainInstruction = "Folder does not exist."
                 KryptonTaskDialog.Content = SelectedSaveFolder
-                ' Parsing "48" gives MessageBoxIcon.Exclamation, the warning icon.
-                KryptonTaskDialog.Icon = DirectCast([Enum].Parse(GetType(MessageBoxIcon), "48"), MessageBoxIcon)
+                KryptonTaskDialog.Icon = MessageBoxIcon.Exclamation
                 KryptonTaskDialog.CommonButtons = TaskDialogButtons.Yes
 
                 Dim goToOptionsCommand As New KryptonTaskDialogCommand()
@@ -592,8 +591,8 @@ Partial Public Class Form1
                                          MessageBoxButtons.YesNo, _
                                          MessageBoxIcon.Question)
 
-        ' Yes returns 6; any other answer leaves the controls untouched.
-        If iReturn = 6 Then ' <--- Yes button was clicked, its vlaue is 6.
+        ' Any answer but Yes leaves the controls untouched.
+        If iReturn = DialogResult.Yes Then
             ResetAllControls()
         End If
 

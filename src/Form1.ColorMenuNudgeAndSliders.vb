@@ -12,8 +12,8 @@ Partial Public Class Form1
             Else
                 ' The angle is passed through to scaleImage for the second text, so resizing and
                 ' rotation are redone together.
-                selTextAngle2 = CType(nudTextAngle2.Value, Single)
-                ResizeModule.scaleImage(ResizeModule.originalLogo3, 3, selTextAngle2)
+                selTextAngle2 = nudTextAngle2.Value
+                scaleImage(originalLogo3, 3, selTextAngle2)
                 If DoNotLoad = False Then pbBallcap.Invalidate()
             End If
         End If
@@ -298,7 +298,7 @@ Partial Public Class Form1
                 newWidth1 = Slider1.Value
                 newHeight1 = Slider1.Value
             End If
-            ResizeModule.scaleImage(ResizeModule.originalLogo1, 1)
+            scaleImage(originalLogo1, 1)
         End If
         ' This repaint sits outside the guard above, so it runs even when nothing was rescaled.
         If DoNotLoad = False Then pbBallcap.Invalidate()
@@ -322,7 +322,7 @@ Partial Public Class Form1
                 newHeight2 = Slider2.Value
             End If
             If Not txtLetter1.Text = String.Empty Then
-                ResizeModule.scaleImage(ResizeModule.originalLogo2, 2, selTextAngle1)
+                scaleImage(originalLogo2, 2, selTextAngle1)
             End If
             If DoNotLoad = False Then pbBallcap.Invalidate()
         End If
@@ -344,7 +344,7 @@ Partial Public Class Form1
                 newHeight3 = Slider3.Value
             End If
             If Not txtLetter2.Text = String.Empty Then
-                ResizeModule.scaleImage(ResizeModule.originalLogo3, 3, selTextAngle2)
+                scaleImage(originalLogo3, 3, selTextAngle2)
             End If
             If DoNotLoad = False Then pbBallcap.Invalidate()
         End If
@@ -406,8 +406,7 @@ Partial Public Class Form1
             objMoving.X = futurePosition.X
             objMoving.Y = futurePosition.Y
         End If
-        Dim point As New System.Drawing.Point(objMoving.X, objMoving.Y)
-        Return point
+        Return objMoving.Location
     End Function
     ''' <summary>
     ''' Expanding this header collapses the other one and swaps the pin icons, so only one panel is

@@ -42,11 +42,11 @@ Partial Public Class Form1
                 KryptonTaskDialog.WindowTitle = "Confirm Exit"
                 KryptonTaskDialog.MainInstruction = "Exiting Ballcap Creator"
                 KryptonTaskDialog.Content = "Are you sure you want to exit?"
-                KryptonTaskDialog.Icon = CType([Enum].Parse(GetType(MessageBoxIcon), CStr(MessageBoxIcon.Question)), MessageBoxIcon)
+                KryptonTaskDialog.Icon = MessageBoxIcon.Question
                 KryptonTaskDialog.CheckboxText = "Don't ask me this again."
                 KryptonTaskDialog.CommonButtons = TaskDialogButtons.Yes Or TaskDialogButtons.No
 
-                Select Case CType(KryptonTaskDialog.ShowDialog(Me), Windows.Forms.DialogResult)
+                Select Case KryptonTaskDialog.ShowDialog(Me)
                     Case DialogResult.Yes
                         If KryptonTaskDialog.CheckboxState Then
                             ConfirmExit = False

@@ -602,11 +602,7 @@ Partial Public Class Form1
     End Sub
 
 
-    ''' <summary>
-    ''' No return type is declared, so the result is an Object, and callers cast it back to a
-    ''' Bitmap.
-    ''' </summary>
-    Function getText1()
+    Function getText1() As Bitmap
 
         Dim TextPath As New System.Drawing.Drawing2D.GraphicsPath
 
@@ -647,7 +643,7 @@ Partial Public Class Form1
     ''' This matches getText1, except that it draws strLetter2. Both lines share the font, colours
     ''' and letter spacing.
     ''' </summary>
-    Function getText2()
+    Function getText2() As Bitmap
 
         Dim TextPath As New System.Drawing.Drawing2D.GraphicsPath
 
@@ -691,7 +687,7 @@ Partial Public Class Form1
                 strLetter1 = txtLetter1.Text
 
                 If originalLogo2 IsNot Nothing Then originalLogo2.Dispose()
-                originalLogo2 = CType(getText1(), Bitmap)
+                originalLogo2 = getText1()
                 Call scaleImage(originalLogo2, 2, CInt(selTextAngle1))
 
             Else
@@ -722,7 +718,7 @@ Partial Public Class Form1
 
                 strLetter2 = txtLetter2.Text
 
-                originalLogo3 = CType(getText2(), Bitmap)
+                originalLogo3 = getText2()
                 Call scaleImage(originalLogo3, 3, CInt(selTextAngle2))
 
             Else
@@ -768,12 +764,12 @@ Partial Public Class Form1
             ' The outline sizes are shared, so both text lines are re-rendered, but only those
             ' that have text.
             If txtLetter1.Text <> String.Empty Then
-                originalLogo2 = CType(getText1(), Bitmap)
+                originalLogo2 = getText1()
                 Call scaleImage(originalLogo2, 2, CInt(selTextAngle1))
             End If
 
             If txtLetter2.Text <> String.Empty Then
-                originalLogo3 = CType(getText2(), Bitmap)
+                originalLogo3 = getText2()
                 Call scaleImage(originalLogo3, 3, CInt(selTextAngle2))
             End If
 
@@ -806,12 +802,12 @@ Partial Public Class Form1
 
 
             If txtLetter1.Text <> String.Empty Then
-                originalLogo2 = CType(getText1(), Bitmap)
+                originalLogo2 = getText1()
                 Call scaleImage(originalLogo2, 2, CInt(selTextAngle1))
             End If
 
             If txtLetter2.Text <> String.Empty Then
-                originalLogo3 = CType(getText2(), Bitmap)
+                originalLogo3 = getText2()
                 Call scaleImage(originalLogo3, 3, CInt(selTextAngle2))
             End If
 

@@ -497,20 +497,20 @@ Module ModBallcap
         ' fromImage and fromFont are checked separately, so both can be on, with the image logo
         ' painted under the text.
         If fromImage = True Then
-            e.Graphics.DrawImage(ResizeModule.curLogo1, ResizeModule.logoLocation1)
+            e.Graphics.DrawImage(curLogo1, logoLocation1)
         End If
 
         If fromFont = True Then
             ' VB string comparison treats Nothing as equal to String.Empty, so an unset letter
             ' string skips its drawing too.
             If strLetter1 <> String.Empty Then
-                e.Graphics.DrawImage(ResizeModule.curLogo2, ResizeModule.logoLocation2)
+                e.Graphics.DrawImage(curLogo2, logoLocation2)
             End If
 
             ' The And here evaluates both sides. Text 2 needs both a non-empty string and
             ' UseText2.
             If strLetter2 <> String.Empty And UseText2 = True Then
-                e.Graphics.DrawImage(ResizeModule.curLogo3, ResizeModule.logoLocation3)
+                e.Graphics.DrawImage(curLogo3, logoLocation3)
             End If
         End If
 

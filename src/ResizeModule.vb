@@ -84,9 +84,7 @@ Module ResizeModule
             w = Newr.Size.Width
         End If
 
-        Dim NewRect As New Rectangle(0, 0, w, w)
-
-        Return NewRect
+        Return New Rectangle(0, 0, w, w)
 
     End Function
 

@@ -59,11 +59,11 @@ Module modFileIO
             .WriteStartElement("Options")
 
             .WriteStartElement("Save_Folder")
-            .WriteString(modFileIO.SelectedSaveFolder)
+            .WriteString(SelectedSaveFolder)
             .WriteEndElement()
 
             .WriteStartElement("Templates_Folder")
-            .WriteString(modFileIO.SelectedTemplateSaveFolder)
+            .WriteString(SelectedTemplateSaveFolder)
             .WriteEndElement()
 
             .WriteStartElement("Confirm_Exit")
@@ -99,19 +99,19 @@ Module modFileIO
                     Select Case reader.NodeType
                         Case XmlNodeType.Element
                             If (reader.Name = "Save_Folder") Then
-                                modFileIO.SelectedSaveFolder = reader.ReadInnerXml.ToString
+                                SelectedSaveFolder = reader.ReadInnerXml
                             End If
                             If (reader.Name = "Templates_Folder") Then
-                                modFileIO.SelectedTemplateSaveFolder = reader.ReadInnerXml.ToString
+                                SelectedTemplateSaveFolder = reader.ReadInnerXml
                             End If
                             If (reader.Name = "Confirm_Exit") Then
                                 ' The stored text is whatever WriteString produced from the
                                 ' Boolean, "True" or "False". Text that CBool cannot convert
                                 ' raises an exception, and nothing in getOptions catches it.
-                                ConfirmExit = CBool(reader.ReadInnerXml.ToString)
+                                ConfirmExit = CBool(reader.ReadInnerXml)
                             End If
                             If (reader.Name = "AutoUpdateOn") Then
-                                AutoUpdateOn = CBool(reader.ReadInnerXml.ToString)
+                                AutoUpdateOn = CBool(reader.ReadInnerXml)
                             End If
                     End Select
                 Loop
@@ -194,11 +194,11 @@ Module modFileIO
                 .WriteEndElement()
 
                 .WriteStartElement("fromImage")
-                .WriteString(modBallcap.fromImage.ToString)
+                .WriteString(fromImage.ToString)
                 .WriteEndElement()
 
                 .WriteStartElement("fromFont")
-                .WriteString(modBallcap.fromFont.ToString)
+                .WriteString(fromFont.ToString)
                 .WriteEndElement()
 
                 If originalLogo1 IsNot Nothing And fromImage = True Then
@@ -409,9 +409,7 @@ Module modFileIO
                 Form1.KryptonTaskDialog.WindowTitle = "Template location not found!"
                 Form1.KryptonTaskDialog.MainInstruction = "Folder does not exist."
                 Form1.KryptonTaskDialog.Content = SelectedTemplateSaveFolder
-                ' Parsing "48" gives the MessageBoxIcon member with value 48, the warning
-                ' (exclamation) icon.
-                Form1.KryptonTaskDialog.Icon = CType([Enum].Parse(GetType(MessageBoxIcon), "48"), Global.System.Windows.Forms.MessageBoxIcon)
+                Form1.KryptonTaskDialog.Icon = MessageBoxIcon.Exclamation
 
                 Form1.KryptonTaskDialog.CommonButtons = ComponentFactory.Krypton.Toolkit.TaskDialogButtons.Yes
 
@@ -438,11 +436,9 @@ Module modFileIO
                 If saveTemplateXML() Then KryptonMessageBox.Show("Template Saved" & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         Else
-            ' The DialogResult is compared with vbYes and vbNo. DialogResult.Yes and vbYes both
-            ' equal 6, and DialogResult.No and vbNo both equal 7.
             Dim answer As Integer = KryptonMessageBox.Show("File exist." & vbCrLf & vbCrLf & SelectedTemplateSaveFolder & TemplateName & ".xml" & vbCrLf & vbCrLf & "Do you want to overwrite the existing file?", "Overwrite file?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
-            If answer = vbYes Then
+            If answer = DialogResult.Yes Then
                 ' The old file is moved aside while the new one is written. It is deleted once the
                 ' new one is saved, and put back if saveTemplateXML fails.
                 FileIO.FileSystem.MoveFile(SelectedTemplateSaveFolder & TemplateName & ".xml", SelectedTemplateSaveFolder & TemplateName & ".xml.bak", True)
@@ -453,7 +449,7 @@ Module modFileIO
                 Else
                     FileIO.FileSystem.MoveFile(SelectedTemplateSaveFolder & TemplateName & ".xml.bak", SelectedTemplateSaveFolder & TemplateName & ".xml", True)
                 End If
-            ElseIf answer = vbNo Then
+            ElseIf answer = DialogResult.No Then
                 Exit Sub
             End If
         End If
